@@ -362,19 +362,19 @@ Check_Error:
 		Dim versionInfo As Utils.FILEINFO
         Dim pDllName As String
 		pDllName = "C:\Program Files\Tornelia\cydeTo\cydeTo.exe"
-		Call GetFileVersionInformation(pDllName)
+		Call GetFileVersionInformation(pDllName, versionInfo)
 		lstResults.Items.Add(Now & " - cydeTo.exe: " & versionInfo.ProductVersion)
 		
 		pDllName = System_Directory & "\nwmedia.dll"
-		Call GetFileVersionInformation(pDllName)
+		Call GetFileVersionInformation(pDllName, versionInfo)
 		lstResults.Items.Add(Now & " - nwmedia.dll: " & versionInfo.ProductVersion)
 		
 		pDllName = "C:\Program Files\Tornelia\cydeTo\VxdConnectorLP.dll"
-		Call GetFileVersionInformation(pDllName)
+		Call GetFileVersionInformation(pDllName, versionInfo)
 		lstResults.Items.Add(Now & " - VxdConnectorLP.dll: " & versionInfo.ProductVersion)
 		
 		pDllName = System_Directory & "\intvlp.dll"
-		Call GetFileVersionInformation(pDllName)
+		Call GetFileVersionInformation(pDllName, versionInfo)
 		lstResults.Items.Add(Now & " - intvlp.exe: " & versionInfo.ProductVersion)
 	End Sub
 	
