@@ -36,6 +36,8 @@ Public Class JobTests
 									ElseIf dialogs.frmValidate.Visible Then
 										dialogs.frmValidate.txtCode.Text = "ORG42"
 										dialogs.frmValidate.cmdOK.PerformClick()
+									Else ' a message box such as "Wrong Code": close it, and the run ends
+										Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(open) open.Visible)?.Close()
 									End If
 								End Sub
 		answer.Start()
@@ -45,6 +47,7 @@ Public Class JobTests
 		form.Hide()
 
 		Assert.Equal({"support", "s3cret"}, {gl_Username, gl_Password})
+		Assert.True(form.btnRegLSP.Enabled)
 		Assert.Contains(report, Results(form))
 		Assert.Equal(nwmedia = "RUNNING", Results(form).Contains("%windir%\system32\nwmedia.dll"))
 		Assert.Equal(svcButton, form.btnStartStopSvc.Text)
