@@ -176,6 +176,7 @@ Exit_btnReport:
         sw = Nothing
         Exit Sub
 Err_btnReport: 
+        lstResults.Items.Add(Now & " - " & Err.Description)
         Resume Exit_btnReport
 	End Sub
 	
@@ -458,7 +459,9 @@ Check_Error:
 		
 		frmLogin.ShowDialog()
 		If frmLogin.LoginSucceeded = True Then
-			RetVal = CStr(TheInet.OpenURL("http://www.validation.example/ValidateUser.aspx?u=" & gl_Username & "&p=" & gl_Password & "&c=" & OrgCode, InetCtlsObjects.DataTypeConstants.icString))
+			RetVal = CStr(TheInet.OpenURL("https://www.validation.example/ValidateUser.aspx?u=" & Uri.EscapeDataString(gl_Username) & "&p=" & Uri.EscapeDataString(gl_Password) & "&c=" & Uri.EscapeDataString(OrgCode), InetCtlsObjects.DataTypeConstants.icString))
+		Else
+			End
 		End If
 		
 LoginErr: 
@@ -512,6 +515,7 @@ Err_Validate:
 
 Exit Sub
         Catch ex As Exception
+            lstResults.Items.Add(Now & " - " & ex.Message)
             Exit Sub
         End Try
 

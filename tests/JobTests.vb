@@ -20,18 +20,30 @@ Public Class JobTests
 		Return String.Join(vbLf, form.lstResults.Items.Cast(Of Object)())
 	End Function
 
+	' Takes the validation server's place: keeps the address asked for, and answers that it can't be reached.
+	Private Class ValidationServer
+		Implements Net.IWebRequestCreate
+		Public Shared Asked As Uri
+
+		Public Function Create(ByVal uri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
+			Asked = uri
+			Throw New Net.WebException("unreachable")
+		End Function
+	End Class
+
 	<Theory>
 	<InlineData("RUNNING", "dll is Alive", "Stop svc")>
 	<InlineData("STOPPED", "Service stopped", "Start svc")>
 	<InlineData("", "Service is NOT Installed", "Start svc")>
 	Public Sub StartUp_SignsInThenReportsTheService(ByVal nwmedia As String, ByVal report As String, ByVal svcButton As String)
 		NewFolder(nwmedia)
+		Net.WebRequest.RegisterPrefix("https://www.validation.example/", New ValidationServer())
 		Dim dialogs = Global.torroTec.My.MyProject.Forms
 		Dim answer As New Timer With {.Interval = 200}
 		AddHandler answer.Tick, Sub()
 									If dialogs.frmLogin.Visible Then
 										dialogs.frmLogin.txtUserName.Text = "support"
-										dialogs.frmLogin.txtPassword.Text = "s3cret"
+										dialogs.frmLogin.txtPassword.Text = "s3 cret&1"
 										dialogs.frmLogin.cmdOK.PerformClick()
 									ElseIf dialogs.frmValidate.Visible Then
 										dialogs.frmValidate.txtCode.Text = "ORG42"
@@ -46,7 +58,8 @@ Public Class JobTests
 		answer.Stop()
 		form.Hide()
 
-		Assert.Equal({"support", "s3cret"}, {gl_Username, gl_Password})
+		Assert.Equal({"support", "s3 cret&1"}, {gl_Username, gl_Password})
+		Assert.Equal("https://www.validation.example/ValidateUser.aspx?u=support&p=s3%20cret%261&c=ORG42", ValidationServer.Asked.AbsoluteUri)
 		Assert.True(form.btnRegLSP.Enabled)
 		Assert.Contains(report, Results(form))
 		Assert.Equal(nwmedia = "RUNNING", Results(form).Contains("%windir%\system32\nwmedia.dll"))
@@ -211,14 +224,17 @@ Public Class JobTests
 		Assert.Empty(form.lstResults.Items)
 	End Sub
 
-	' Close ends the program: run as a user does, from the sign-in to the Close button.
-	<Fact>
-	Public Sub Close_EndsTheProgram()
+	' Close ends the program, and so does cancelling the sign-in: run as a user does, from the sign-in.
+	<Theory>
+	<InlineData(False)>
+	<InlineData(True)>
+	Public Sub CloseOrCancelledSignIn_EndsTheProgram(ByVal cancelSignIn As Boolean)
 		NewFolder("RUNNING")
 		Dim program = Process.Start(New ProcessStartInfo("mono", """" & New Uri(GetType(frmtorroTec).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False})
 		Try
 			Dim click = "--onlyvisible --name ^OK$ mousemove --window %1 10 10 click 1"
-			For Each steps In {"--onlyvisible --name ^Login$ windowfocus --sync %1 key s u p p o r t Tab s 3 c r e t", click, "--onlyvisible --name ^Validate$ windowfocus --sync %1 key O R G 4 2", click, "--onlyvisible --name ^Close$ mousemove --window %1 10 10 click 1"}
+			Dim signIn = {"--onlyvisible --name ^Login$ windowfocus --sync %1 key s u p p o r t Tab s 3 c r e t", click, "--onlyvisible --name ^Validate$ windowfocus --sync %1 key O R G 4 2", click, "--onlyvisible --name ^Close$ mousemove --window %1 10 10 click 1"}
+			For Each steps In If(cancelSignIn, {"--onlyvisible --name ^Login$", "--onlyvisible --name ^Cancel$ mousemove --window %1 10 10 click 1"}, signIn)
 				Process.Start(New ProcessStartInfo("timeout", "30 xdotool search --sync " & steps) With {.UseShellExecute = False}).WaitForExit()
 			Next
 			Assert.True(program.WaitForExit(30000))
