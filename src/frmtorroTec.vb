@@ -120,16 +120,16 @@ Err_btnCleanWin:
 			Dim theData As PCProxyLib.DataController
 			Dim theDataTable As PCProxyLib.DataTable
 			Dim theStatus As String
-			Dim satusDesc As String
+			Dim statusDesc As String
 			Dim no_dll As Boolean
 			
 			If btnRemovedll.Text = "Remove dll" Then
 				btnRemovedll.Text = "Restore dll"
-				satusDesc = "removed"
+				statusDesc = "removed"
 				no_dll = True
 			Else
 				btnRemovedll.Text = "Remove dll"
-				satusDesc = "restored"
+				statusDesc = "restored"
 				no_dll = False
 			End If
 			
@@ -149,7 +149,7 @@ Err_btnCleanWin:
 			If theStatus <> "" Then
                 lstResults.Items.Add(Now & " - Error saving: " & theStatus)
 			Else
-				lstResults.Items.Add(Now & " - dll " & satusDesc)
+				lstResults.Items.Add(Now & " - dll " & statusDesc)
 			End If
 
             LoadINIFile()
@@ -208,17 +208,17 @@ Err_btnReport:
 
     End Sub
 	
-    Private Function CheckService(ByVal Name_Renamed As String) As Boolean
+    Private Function CheckService(ByVal serviceName As String) As Boolean
         Dim objWMIService As Object
         Dim objServiceColl As Object
         Dim objService As Object
 
         Try
             objWMIService = GetObject("winmgmts:")
-            objServiceColl = objWMIService.ExecQuery("Select Name from Win32_Service where Name = '" & Replace(Replace(Name_Renamed, "\", "\\"), "'", "\'") & "'")
+            objServiceColl = objWMIService.ExecQuery("Select Name from Win32_Service where Name = '" & Replace(Replace(serviceName, "\", "\\"), "'", "\'") & "'")
 
             For Each objService In objServiceColl
-                If LCase(objService.Name) = LCase(Name_Renamed) Then
+                If LCase(objService.Name) = LCase(serviceName) Then
                     CheckService = True
                 End If
             Next
@@ -379,7 +379,7 @@ Check_Error:
 		lstResults.Items.Add(Now & " - intvlp.exe: " & versionInfo.ProductVersion)
 	End Sub
 	
-	Private Sub frmtorroTec_Disposed1(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+	Private Sub frmtorroTec_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
         ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
         End
@@ -480,7 +480,7 @@ Err_Validate:
         Resume Exit_Validate
     End Function
 	
-	Private Sub Form_Terminate_Renamed()
+	Private Sub Form_Terminate()
 		Dim lValue As Integer
 		ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
 		ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
