@@ -19,8 +19,6 @@ Friend Class frmtorroTec
 	End Sub
 	
 	Private Sub btnOpendll_Click()
-        Dim lValue As Integer
-		
 		If btnOpenClosedll.Text = "Open dll" Then
             ovxdLP.Action(104, 256, 256, 256, 256, 256, 255)
 			btnOpenClosedll.PerformClick()
@@ -61,7 +59,6 @@ Err_btnCleanWin:
 		Dim oLSPList As String
 		Dim aLSP() As String
         Dim iCtr As Short
-		Dim iCtr1 As Integer
 		Dim iConflict As Integer
 		Dim iInstalled As Integer
 		
@@ -91,16 +88,12 @@ Err_btnCleanWin:
 	End Sub
 	
 	Private Sub btnRegLSP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRegLSP.Click
-		Dim isReg As Boolean
-		
 		Try
 			If btnRegLSP.Text = "Unreg LSP" Then
 				btnRegLSP.Text = "Reg LSP"
-				isReg = False
 				Call DoProcess("", ProcessWindowStyle.Normal, 30000, "c:\windows\system32\intvlp.exe", "/uni_uEUm179225")
 			Else
 				btnRegLSP.Text = "Unreg LSP"
-				isReg = True
 				Call DoProcess("", ProcessWindowStyle.Normal, 30000, "c:\windows\system32\intvlp.exe", "")
 			End If
 
@@ -143,7 +136,6 @@ Err_btnCleanWin:
 			End If
 			theDataTable.Commit()
 			
-			theData = GetDataController
 			theStatus = theData.Save()
 		
 			If theStatus <> "" Then
@@ -165,7 +157,6 @@ Err_btnCleanWin:
         Dim FilePath As String = "C:\Documents and Settings\All Users\Application Data\cydeTo\OutError.txt"
         Dim fs As FileStream = New FileStream(FilePath, FileMode.Create, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs)
-        Dim KeyValue As String
 		
         For fCtr = 0 To lstResults.Items.Count - 1
             sw.WriteLine(VB6.GetItemString(lstResults, fCtr))
@@ -240,7 +231,6 @@ Err_btnReport:
 		
 		theData = GetDataController
 		theVersionNumber = theData.IsRedirector
-		theData = GetDataController
 		theDataTable = theData.GetTable(PCProxyLib._Tables.PROGRAM)
 		theStatus = theDataTable.GetString("dlltoload")
 		If theStatus <> "" Then
@@ -292,8 +282,6 @@ Check_Error:
     End Sub
 	
 	Private Sub btnOpenClosedll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOpenClosedll.Click
-        Dim lValue As Integer
-		
 		If btnOpenClosedll.Text = "Open dll" Then
             ovxdLP.Action(104, 256, 256, 256, 256, 256, 255)
 			btnOpenClosedll.Text = "Block dll"
@@ -391,8 +379,6 @@ Check_Error:
 		Dim theStatus As String
         Dim Version As Integer
 
-        Dim Z As Integer
-
         Try
             DoLogin()
             If frmValidate.ValidateSucceeded = False Then
@@ -409,7 +395,6 @@ Check_Error:
 
             If Licensing.IsModuleRunning > 0 Then
                 theData = GetDataController
-                theData = GetDataController
                 theDataTable = theData.GetTable(PCProxyLib._Tables.PROGRAM)
                 theStatus = theDataTable.GetString("dlltoload")
                 If theStatus = "" Then
@@ -425,8 +410,7 @@ Check_Error:
 
                 If Version = 770 Then
                     lstResults.Items.Add(Now & " - dll is Alive")
-                    Z = 1
-                    ovxdLP.Action(103, Z, 1, 1, 1, 1, 1)
+                    ovxdLP.Action(103, 1, 1, 1, 1, 1, 1)
                 Else
                     lstResults.Items.Add(Now & " - dll does not respond")
                 End If
@@ -481,7 +465,6 @@ Err_Validate:
     End Function
 	
 	Private Sub Form_Terminate()
-		Dim lValue As Integer
 		ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
 		ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
 		End
